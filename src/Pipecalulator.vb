@@ -201,6 +201,7 @@ Public Class Pipecalulator
                                 ' and then everything from the comma on is cut, leaving "8".
                                 If gesamtlang(count1 + pointlength) >= "5" Then  'runden
                                     gesamtlang = CStr((CDbl(gesamtlang) + 1))
+                                    count1 = gesamtlang.IndexOf(",")
                                 End If
                                 gesamtlang = gesamtlang.Remove(count1, gesamtlang.Length - count1)
                             End If
@@ -284,7 +285,7 @@ Public Class Pipecalulator
                                                 gewicht = gewicht.Insert(count1 - 3, ".")
                                                 count1 -= 4
                                             Loop
-                                            count1 = 0
+                                            count1 = gesamtgew.Length
                                             If Not (CDbl(Rohrlänge.Text) = 0) And Not (CDbl(Stück.Text) = 0) Then        'Nur rechnen wenn Eingaben in Textfelder existieren!
                                                 For i As Integer = 0 To gesamtgew.Length - 1       'Suche der Stelle , an der es (,) gibt und wie weit zurück gebeben werden muss wenn Cint =0 dann bis zur 1.Stelle
                                                     If gesamtgew(i) = "," Then

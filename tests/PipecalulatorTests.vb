@@ -76,6 +76,9 @@ Public Class PipecalulatorTests
             Assert.Equal("8", form.Controls("Gesamtlänge").Text)
             Enter(form, "Rohrlänge", "30", "Stück", "100")
             Assert.Equal("3.000", form.Controls("Gesamtlänge").Text)
+            Enter(form, "Rohrlänge", "9,5", "Stück", "1")
+            Assert.Equal("10", form.Controls("Gesamtlänge").Text)
+            Assert.Equal("0,117", form.Controls("Gesamtgewicht").Text)
         End Using
     End Sub
 
@@ -85,6 +88,8 @@ Public Class PipecalulatorTests
             Enter(form, "Außendurchmesser", "100", "Wandstärke", "5", "Rohrlänge", "2,5", "Stück", "3")
             Assert.Equal("11,7142", form.Controls("Einzelgewicht").Text)
             Assert.Equal("0,094", form.Controls("Gesamtgewicht").Text)
+            Enter(form, "Außendurchmesser", "3000", "Wandstärke", "1000", "Rohrlänge", "25", "Stück", "40")
+            Assert.Equal("49.323", form.Controls("Gesamtgewicht").Text)
         End Using
     End Sub
 
