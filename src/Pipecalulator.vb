@@ -176,7 +176,7 @@ Public Class Pipecalulator
 
         If inputAußendurchmesser = True And inputWandstärke = True Then    'Abfrage ob bereites vergekommene Eingaben existieren
             'Berechnung Gesamtlänge
-            If Not (Rohrlänge.Text = "") Then
+            If Not (Rohrlänge.Text = "" Or Rohrlänge.Text = ",") Then
                 If Not (Stück.Text = "") Then
                     If CDbl(Rohrlänge.Text) <= 30 Then
 
@@ -233,9 +233,9 @@ Public Class Pipecalulator
 
         If inputAußendurchmesser = True And inputWandstärke = True Then    'Abfrage ob bereites vergekommene Eingaben existieren
             'Berechnung Gewicht
-            If Not (Außendurchmesser.Text = "") Then                                                ' Auf leere Eingaben überprüfen
-                If Not (Wandstärke.Text = "") Then                                                ' Auf leere Eingaben überprüfen
-                    If Not (Rohrlänge.Text = "") Then                                                ' Auf leere Eingaben überprüfen
+            If Not (Außendurchmesser.Text = "" Or Außendurchmesser.Text = ",") Then                                                ' Auf leere Eingaben überprüfen
+                If Not (Wandstärke.Text = "" Or Wandstärke.Text = ",") Then                                                ' Auf leere Eingaben überprüfen
+                    If Not (Rohrlänge.Text = "" Or Rohrlänge.Text = ",") Then                                                ' Auf leere Eingaben überprüfen
                         If Not (Stück.Text = "") Then                                                ' Auf leere Eingaben überprüfen
                             Wands = CDbl(Wandstärke.Text)                                              ' Convertierung in double zur Berechnung
                             Außend = CDbl(Außendurchmesser.Text)
@@ -263,6 +263,7 @@ Public Class Pipecalulator
                                         ' 1000 turns kg into tonnes.
                                         gesamtgew = CStr(CDbl(gewicht) * CDbl(gesamtlang) / 1000)
                                         If CDbl(gewicht) >= 0 And CDbl(gesamtgew) >= 0 Then                              'Abfrage zum Schutz der Berechnung vor Negativwerten, durch die vorausfülende Berechnung
+                                            count1 = gewicht.Length
                                             For i As Integer = 0 To gewicht.Length - 1       'Suche der Stelle , an der es (,) gibt und wie weit zurück gebeben werden muss wenn Cint =0 dann bis zur 1.Stelle
                                                 If gewicht(i) = "," Then
                                                     count1 = i

@@ -90,6 +90,7 @@ Public Class PipecalulatorTests
             Assert.Equal("0,094", form.Controls("Gesamtgewicht").Text)
             Enter(form, "Außendurchmesser", "3000", "Wandstärke", "1000", "Rohrlänge", "25", "Stück", "40")
             Assert.Equal("49.323", form.Controls("Gesamtgewicht").Text)
+            Assert.Equal("49.323", form.Controls("Einzelgewicht").Text)
         End Using
     End Sub
 
@@ -110,6 +111,12 @@ Public Class PipecalulatorTests
             Assert.Equal("", form.Controls("ErrorM").Text)
             Enter(form, "Wandstärke", "5,1")
             Assert.Equal("Wandstärke max. 50 % des Außendurchmessers erlaubt!", form.Controls("ErrorM").Text)
+            Enter(form, "Wandstärke", ",")
+            Assert.Equal("Bitte geben Sie eine Wandstärke ein!", form.Controls("ErrorM").Text)
+            Enter(form, "Wandstärke", "5", "Außendurchmesser", ",")
+            Assert.Equal("Bitte geben Sie einen Außendurchemesser ein!", form.Controls("ErrorM").Text)
+            Enter(form, "Außendurchmesser", "100", "Rohrlänge", ",")
+            Assert.Equal("Bitte geben Sie eine Rohrlänge ein!", form.Controls("ErrorM").Text)
         End Using
     End Sub
 
