@@ -8,7 +8,7 @@ Public Class Pipecalulator
     ''' gesamtlang carries the result of BerechnenLänge into BerechnenGewicht. count1 is shared by
     ''' both methods in the same way.
     ''' </summary>
-    Dim texte, gewicht, gesamtlang, gesamtgew As String
+    Dim gewicht, gesamtlang, gesamtgew As String
     Dim count, count1, langstring, pointlength, lang As Integer
 
     ''' <summary>
@@ -29,8 +29,7 @@ Public Class Pipecalulator
             ' For digits and Backspace both branches accept the key, so an older value does not
             ' change the outcome.
             For i As Integer = 0 To Wandstärke.TextLength - 1
-                texte = ","
-                If Wandstärke.Text(i) = texte Then
+                If Wandstärke.Text(i) = "," Then
                     komma = True
                 End If
             Next
@@ -66,8 +65,7 @@ Public Class Pipecalulator
         If (Asc(e.KeyChar) = 44) Or (Asc(e.KeyChar) = 46) Then
             komma = False
             For i As Integer = 0 To Außendurchmesser.TextLength - 1
-                texte = ","
-                If Außendurchmesser.Text(i) = texte Then
+                If Außendurchmesser.Text(i) = "," Then
                     komma = True
                 End If
             Next
