@@ -272,7 +272,7 @@ Public Class Pipecalulator
                                             If gewicht.Length - count1 > 5 Then
                                                 'Runden der Ergebnisse
                                                 pointlength = 5
-                                                If gewicht(count1 + 5) >= "5" Then  'runden
+                                                If gewicht(count1 + pointlength) >= "5" Then  'runden
                                                     gewicht = CStr((CDbl(gewicht) + 0.0001))
                                                 End If
                                                 gewicht = gewicht.Remove(count1 + pointlength, gewicht.Length - pointlength - count1)
